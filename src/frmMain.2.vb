@@ -807,4 +807,70 @@ Partial Public Class frmMain
 
     End Sub
 
+    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+        QueryPerformanceFrequency(Freq)
+        strBaudRate = "115200"
+
+        CheckCOMPorts()
+        CheckDrivers()
+
+    End Sub
+
+    Sub ShowWaitCursor()
+
+        UseWaitCursor = True
+
+    End Sub
+
+    Sub ShowCursor()
+
+        UseWaitCursor = False
+
+    End Sub
+
+    Sub EnableInterface(Optional ByVal booEnabled As Boolean = True)
+
+        For Each objControl As Object In New Object() {ledOut1, ledOut2, ledOut3, ledOut4, ledOut5, ledOut6, ledOut7, ledOut8, _
+                cmdAutoDoubleTapTest, cmdTTLCalibrationOn, NewToolStripButton, ToolStripButton1, NewToolStripMenuItem, _
+                cmdCheckRegistry, cmdCheckSettings, cboCOMPort}
+            objControl.Enabled = booEnabled
+        Next
+
+        cmdTTLCalibrationStop.Enabled = False
+
+    End Sub
+
+    Sub DisableInterface()
+
+        EnableInterface(False)
+
+    End Sub
+
+    Sub ResetCOMPort()
+
+        If comPort.IsOpen Then
+            comPort.Close()
+        End If
+
+        ledConnected.Value = False
+        ledNotConnected.Value = True
+
+        intResetCounter = 0
+        tmrOpenCOMPort.Enabled = True
+
+    End Sub
+
+    Sub NewClear()
+
+        booReset = True
+        For Each ledOut As NationalInstruments.UI.WindowsForms.Led In New NationalInstruments.UI.WindowsForms.Led() {ledOut1, ledOut2, ledOut3, ledOut4, ledOut5, ledOut6, ledOut7, ledOut8}
+            ledOut.Value = False
+        Next
+        booReset = False
+
+        CheckOutLEDs()
+
+    End Sub
+
 End Class

@@ -126,6 +126,10 @@ Partial Public Class frmMain
     Dim booAutoTest As Boolean = False
     Dim strMessageText As String
     Dim booFirstRun As Boolean = True
+    Dim strCOMPort As String
+    Dim strBaudRate As String
+    Dim booCOMPortOrJALROTECConnected As Boolean
+    Public Shared strRTFFile As String
 
     ''' <summary>
     ''' The control fields stay Nothing until InitializeComponent creates them, so it must run
@@ -150,6 +154,17 @@ Partial Public Class frmMain
             ' controls even if disposing the components throws.
             MyBase.Dispose(disposing)
         End Try
+    End Sub
+
+    Sub Wait(ByVal intMilliseconds As Integer)
+
+        Dim swWait As Stopwatch = Stopwatch.StartNew()
+
+        Do While swWait.ElapsedMilliseconds < intMilliseconds
+            Application.DoEvents()
+            Sleep(1)
+        Loop
+
     End Sub
 
 End Class
