@@ -1,0 +1,93 @@
+Imports System.Reflection
+Imports Microsoft.Win32
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Opens frmMain as the program does, pumps its messages, and reads and answers the message
+''' boxes it shows, which are modal and would otherwise hang a test.
+''' </summary>
+Module TestHelpers
+
+    Friend Const strDriverKey As String = "HKEY_LOCAL_MACHINE\SYSTEM\CurrentControlSet\Enum\FTDIBUS\VID_0403+PID_6001+BBTKUSBTTLA\0000\Device Parameters"
+    Friend ReadOnly strModulePath As String = "/tmp/ttyUSBTTL-test-" & Process.GetCurrentProcess().Id
+
+    Friend lstMessages As New List(Of String)
+    Friend diaAnswer As DialogResult = DialogResult.No
+    Dim tmrMessageWatch As Timer
+
+    ''' <summary>Points Mono's registry at a copy of stubs/registry, never at the tracked one.</summary>
+    Sub UseRegistryCopy(ByVal strPortName As String, ByVal intLatencyTimer As Integer)
+
+        If Environment.GetEnvironmentVariable("MONO_REGISTRY_PATH") Is Nothing Then
+            Dim strCopy As String = Path.Combine(Path.GetTempPath(), "usbttl-registry-" & Process.GetCurrentProcess().Id)
+            For Each strFile As String In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "registry"), "*", SearchOption.AllDirectories)
+                Dim strTarget As String = strCopy & strFile.Substring(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "registry").Length)
+                Directory.CreateDirectory(Path.GetDirectoryName(strTarget))
+                File.Copy(strFile, strTarget, True)
+            Next
+            Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", strCopy)
+        End If
+
+        Registry.SetValue(strDriverKey, "LatencyTimer", intLatencyTimer)
+        If strPortName Is Nothing Then
+            Registry.LocalMachine.OpenSubKey(strDriverKey.Substring(strDriverKey.IndexOf("\") + 1), True).DeleteValue("PortName", False)
+        Else
+            Registry.SetValue(strDriverKey, "PortName", strPortName)
+        End If
+
+    End Sub
+
+    Function OpenMain(Optional ByVal strPortName As String = Nothing, Optional ByVal intLatencyTimer As Integer = 1) As frmMain
+
+        UseRegistryCopy(If(strPortName, strModulePath), intLatencyTimer)
+        lstMessages.Clear()
+        diaAnswer = DialogResult.No
+        If tmrMessageWatch Is Nothing Then
+            tmrMessageWatch = New Timer With {.Interval = 50}
+            AddHandler tmrMessageWatch.Tick, AddressOf AnswerMessageBoxes
+        End If
+        tmrMessageWatch.Start()
+
+        Dim frmTest As New frmMain()
+        frmTest.Show()
+        Pump(200)
+        Return frmTest
+
+    End Function
+
+    Private Sub AnswerMessageBoxes(ByVal sender As Object, ByVal e As EventArgs)
+
+        For Each frmOpen As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If frmOpen.GetType().Name = "MessageBoxForm" AndAlso frmOpen.Visible Then
+                Dim fldText As FieldInfo = frmOpen.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                Dim cmdButtons As Button() = frmOpen.Controls.OfType(Of Button)().ToArray()
+                Dim cmdAnswer As Button = If(cmdButtons.FirstOrDefault(Function(cmdButton) cmdButton.DialogResult = diaAnswer), cmdButtons.First())
+                lstMessages.Add(CStr(fldText.GetValue(frmOpen)))
+                cmdAnswer.PerformClick()
+            End If
+        Next
+
+    End Sub
+
+    Sub Pump(ByVal intMilliseconds As Integer)
+
+        WaitFor(Function() False, intMilliseconds)
+
+    End Sub
+
+    Function WaitFor(ByVal fnDone As Func(Of Boolean), Optional ByVal intTimeoutMs As Integer = 5000) As Boolean
+
+        Dim swWait As Stopwatch = Stopwatch.StartNew()
+        Do Until fnDone()
+            If swWait.ElapsedMilliseconds > intTimeoutMs Then
+                Return False
+            End If
+            Application.DoEvents()
+            Threading.Thread.Sleep(5)
+        Loop
+        Return True
+
+    End Function
+
+End Module
