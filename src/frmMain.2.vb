@@ -530,7 +530,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
 
         Cursor = Cursors.WaitCursor
         ShowWaitCursor()
@@ -543,49 +543,49 @@ Partial Public Class frmMain
     ''' All eight handlers send the full output byte through CheckOutLEDs. Nothing is sent while
     ''' booReset is set.
     ''' </summary>
-    Private Sub ledOut1_StateChanged(ByVal sender As System.Object, ByVal e As NationalInstruments.UI.ActionEventArgs)
+    Private Sub ledOut1_StateChanged(ByVal sender As System.Object, ByVal e As NationalInstruments.UI.ActionEventArgs) Handles ledOut1.StateChanged
         If Not booReset Then
             CheckOutLEDs()
         End If
     End Sub
 
-    Private Sub ledOut2_StateChanged(ByVal sender As System.Object, ByVal e As NationalInstruments.UI.ActionEventArgs)
+    Private Sub ledOut2_StateChanged(ByVal sender As System.Object, ByVal e As NationalInstruments.UI.ActionEventArgs) Handles ledOut2.StateChanged
         If Not booReset Then
             CheckOutLEDs()
         End If
     End Sub
 
-    Private Sub ledOut3_StateChanged(ByVal sender As System.Object, ByVal e As NationalInstruments.UI.ActionEventArgs)
+    Private Sub ledOut3_StateChanged(ByVal sender As System.Object, ByVal e As NationalInstruments.UI.ActionEventArgs) Handles ledOut3.StateChanged
         If Not booReset Then
             CheckOutLEDs()
         End If
     End Sub
 
-    Private Sub ledOut4_StateChanged(ByVal sender As System.Object, ByVal e As NationalInstruments.UI.ActionEventArgs)
+    Private Sub ledOut4_StateChanged(ByVal sender As System.Object, ByVal e As NationalInstruments.UI.ActionEventArgs) Handles ledOut4.StateChanged
         If Not booReset Then
             CheckOutLEDs()
         End If
     End Sub
 
-    Private Sub ledOut5_StateChanged(ByVal sender As System.Object, ByVal e As NationalInstruments.UI.ActionEventArgs)
+    Private Sub ledOut5_StateChanged(ByVal sender As System.Object, ByVal e As NationalInstruments.UI.ActionEventArgs) Handles ledOut5.StateChanged
         If Not booReset Then
             CheckOutLEDs()
         End If
     End Sub
 
-    Private Sub ledOut6_StateChanged(ByVal sender As System.Object, ByVal e As NationalInstruments.UI.ActionEventArgs)
+    Private Sub ledOut6_StateChanged(ByVal sender As System.Object, ByVal e As NationalInstruments.UI.ActionEventArgs) Handles ledOut6.StateChanged
         If Not booReset Then
             CheckOutLEDs()
         End If
     End Sub
 
-    Private Sub ledOut7_StateChanged(ByVal sender As System.Object, ByVal e As NationalInstruments.UI.ActionEventArgs)
+    Private Sub ledOut7_StateChanged(ByVal sender As System.Object, ByVal e As NationalInstruments.UI.ActionEventArgs) Handles ledOut7.StateChanged
         If Not booReset Then
             CheckOutLEDs()
         End If
     End Sub
 
-    Private Sub ledOut8_StateChanged(ByVal sender As System.Object, ByVal e As NationalInstruments.UI.ActionEventArgs)
+    Private Sub ledOut8_StateChanged(ByVal sender As System.Object, ByVal e As NationalInstruments.UI.ActionEventArgs) Handles ledOut8.StateChanged
         If Not booReset Then
             CheckOutLEDs()
         End If
@@ -621,7 +621,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub NewToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewToolStripButton.Click
+    Private Sub NewToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewToolStripButton.Click, NewToolStripMenuItem.Click
 
         NewClear()
 
@@ -657,7 +657,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub cmdCheckRegistry_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdCheckRegistry_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCheckRegistry.Click
 
         CheckDrivers()
 
@@ -728,7 +728,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub tmrOpenCOMPort_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tmrOpenCOMPort_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrOpenCOMPort.Tick
 
         ' Disabled first so the open sequence runs only once per enable.
         tmrOpenCOMPort.Enabled = False
@@ -804,6 +804,77 @@ Partial Public Class frmMain
 
         ' Runs whether or not the port opened, so the driver latency is always checked.
         CheckDrivers()
+
+    End Sub
+
+    Private Sub cmdCheckSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCheckSettings.Click
+
+        strCOMPort = cboCOMPort.Text
+        ResetCOMPortToolStripMenuItem_Click(sender, e)
+
+    End Sub
+
+    Private Sub comPort_DataReceived(ByVal sender As Object, ByVal e As SerialDataReceivedEventArgs) Handles comPort.DataReceived
+
+        ' The PC clock is read first, so the time of arrival does not wait for the UI thread.
+        QueryPerformanceCounter(Ctr2)
+        strBytesReceived = comPort.ReadExisting()
+        Invoke(New MethodInvoker(AddressOf ShowBytesReceived))
+
+    End Sub
+
+    Sub ShowBytesReceived()
+
+        rtbReceived.AppendText(strBytesReceived)
+
+        If booSingleTap And strBytesReceived = "XX" Then
+
+            dblElapsedTime = (Ctr2 - Ctr1) / Freq * 1000
+            lblElapsed.Text = FormatNumber(dblElapsedTime, 3) & "mS"
+            If booAutoTest Then
+                strTimingTestData(intTimingTestCounter) = Str(dblElapsedTime)
+            Else
+                booSingleTap = False
+            End If
+
+        ElseIf booDoubleTap Then
+
+            dblElapsedTime = Val("&H" & strBytesReceived) / intPICFactor
+            lblElapsed.Text = FormatNumber(dblElapsedTime, 3) & "mS"
+            If booAutoTest Then
+                strTimingTestData(intTimingTestCounter) = Str(dblElapsedTime)
+            End If
+            booDoubleTap = False
+
+        Else
+
+            txtPortInValue.Text = strBytesReceived
+            CheckInLEDs()
+
+            ' Line 1 is bit 0: going high starts the timing, going low ends it.
+            Dim intLine1 As Integer = Val("&H" & strBytesReceived) And 1
+            If booTTLCalibration And intLine1 <> (Val("&H" & strLastInputHexValue) And 1) Then
+                If intLine1 = 1 Then
+                    Ctr1 = Ctr2
+                Else
+                    dblElapsedTime = (Ctr2 - Ctr1) / Freq * 1000
+                    lblElapsed.Text = FormatNumber(dblElapsedTime, 3) & "mS"
+                    If booAutoTest Then
+                        intTimingTestCounter = intTimingTestCounter + 1
+                        strTimingTestData(intTimingTestCounter) = Str(dblElapsedTime)
+                        If intTimingTestCounter = intTTCycles Then
+                            booAutoTest = False
+                            booTTLCalibration = False
+                            EnableInterface()
+                            DisplayDoubleTapData()
+                        End If
+                    End If
+                End If
+            End If
+
+            strLastInputHexValue = strBytesReceived
+
+        End If
 
     End Sub
 

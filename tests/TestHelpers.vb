@@ -19,10 +19,12 @@ Module TestHelpers
     ''' <summary>Points Mono's registry at a copy of stubs/registry, never at the tracked one.</summary>
     Sub UseRegistryCopy(ByVal strPortName As String, ByVal intLatencyTimer As Integer)
 
+        Dim strRegistry As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "registry")
+
         If Environment.GetEnvironmentVariable("MONO_REGISTRY_PATH") Is Nothing Then
             Dim strCopy As String = Path.Combine(Path.GetTempPath(), "usbttl-registry-" & Process.GetCurrentProcess().Id)
-            For Each strFile As String In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "registry"), "*", SearchOption.AllDirectories)
-                Dim strTarget As String = strCopy & strFile.Substring(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "registry").Length)
+            For Each strFile As String In Directory.GetFiles(strRegistry, "*", SearchOption.AllDirectories)
+                Dim strTarget As String = strCopy & strFile.Substring(strRegistry.Length)
                 Directory.CreateDirectory(Path.GetDirectoryName(strTarget))
                 File.Copy(strFile, strTarget, True)
             Next
@@ -38,9 +40,9 @@ Module TestHelpers
 
     End Sub
 
-    Function OpenMain(Optional ByVal strPortName As String = Nothing, Optional ByVal intLatencyTimer As Integer = 1) As frmMain
+    Function OpenMain(Optional ByVal booDriverInstalled As Boolean = True, Optional ByVal intLatencyTimer As Integer = 1) As frmMain
 
-        UseRegistryCopy(If(strPortName, strModulePath), intLatencyTimer)
+        UseRegistryCopy(If(booDriverInstalled, strModulePath, Nothing), intLatencyTimer)
         lstMessages.Clear()
         diaAnswer = DialogResult.No
         If tmrMessageWatch Is Nothing Then
@@ -55,6 +57,14 @@ Module TestHelpers
         Return frmTest
 
     End Function
+
+    ''' <summary>Apply, as a user clicks it, then waits until Status shows the module connected.</summary>
+    Sub Connect(ByVal frmTest As frmMain)
+
+        frmTest.cmdCheckSettings.PerformClick()
+        Assert.True(WaitFor(Function() frmTest.ledConnected.Value))
+
+    End Sub
 
     Private Sub AnswerMessageBoxes(ByVal sender As Object, ByVal e As EventArgs)
 
@@ -91,3 +101,46 @@ Module TestHelpers
     End Function
 
 End Module
+
+''' <summary>The module stand-in (stubs/USBTTLModule) on strModulePath, with its standard input and output.</summary>
+Friend Class ModuleStandIn
+    Implements IDisposable
+
+    ReadOnly prcModule As Process
+    ReadOnly lstOutput As New List(Of String)
+
+    Sub New()
+
+        prcModule = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "USBTTLModule.exe") & """ " & strModulePath) With {
+            .UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True})
+        AddHandler prcModule.OutputDataReceived, AddressOf AddOutput
+        prcModule.BeginOutputReadLine()
+        Assert.True(WaitFor(Function() Outputs.Any()))
+
+    End Sub
+
+    Private Sub AddOutput(ByVal sender As Object, ByVal e As DataReceivedEventArgs)
+        SyncLock lstOutput
+            If e.Data IsNot Nothing Then lstOutput.Add(e.Data)
+        End SyncLock
+    End Sub
+
+    ''' <summary>The lines the stand-in printed: its banner, then one "Outputs: XX" a byte received.</summary>
+    ReadOnly Property Outputs As String()
+        Get
+            SyncLock lstOutput
+                Return lstOutput.ToArray()
+            End SyncLock
+        End Get
+    End Property
+
+    Sub SetInputs(ByVal strHexPair As String)
+        prcModule.StandardInput.WriteLine(strHexPair)
+    End Sub
+
+    Sub Dispose() Implements IDisposable.Dispose
+        prcModule.Kill()
+        prcModule.WaitForExit()
+    End Sub
+
+End Class
