@@ -138,6 +138,11 @@ Friend Class ModuleStandIn
         prcModule.StandardInput.WriteLine(strHexPair)
     End Sub
 
+    ''' <summary>Stops the stand-in where it stands, so nothing answers any more.</summary>
+    Sub Suspend()
+        Process.Start("kill", "-STOP " & prcModule.Id).WaitForExit()
+    End Sub
+
     Sub Dispose() Implements IDisposable.Dispose
         prcModule.Kill()
         prcModule.WaitForExit()

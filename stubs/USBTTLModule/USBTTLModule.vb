@@ -7,7 +7,6 @@
 ' Start: mono USBTTLModule.exe /tmp/ttyUSBTTL
 
 Imports System.Runtime.InteropServices
-Imports System.Text.RegularExpressions
 
 Module USBTTLModule
 
@@ -81,7 +80,7 @@ Module USBTTLModule
                 ElseIf chrByte = "<" And swTimer.IsRunning Then
                     swTimer.Stop()
                     Send(CInt(Math.Min(255, Math.Round(Math.Max(swTimer.Elapsed.TotalMilliseconds, intBytesTimed * dblByteMS) * dblPICFactor))).ToString("X2"))
-                ElseIf Uri.IsHexDigit(chrByte) Then
+                ElseIf InStr("0123456789ABCDEFabcdef", chrByte) > 0 Then
                     strHexPair = strHexPair & chrByte
                     If strHexPair.Length = 2 Then
                         Console.WriteLine("Outputs: " & strHexPair.ToUpper())
@@ -102,9 +101,10 @@ Module USBTTLModule
         Dim strLine As String = Console.ReadLine()
 
         Do Until strLine Is Nothing
-            For Each mtcPair As Match In Regex.Matches(strLine, "[0-9A-Fa-f]{2}")
-                If mtcPair.Value.ToUpper() <> strInputValue Then
-                    strInputValue = mtcPair.Value.ToUpper()
+            strLine = strLine.Replace(" ", "").ToUpper()
+            For intPair As Integer = 0 To strLine.Length - 2 Step 2
+                If InStr("0123456789ABCDEF", strLine(intPair)) > 0 And InStr("0123456789ABCDEF", strLine(intPair + 1)) > 0 And strLine.Substring(intPair, 2) <> strInputValue Then
+                    strInputValue = strLine.Substring(intPair, 2)
                     Send(strInputValue)
                 End If
             Next
