@@ -878,6 +878,26 @@ Partial Public Class frmMain
 
     End Sub
 
+    Private Sub HowDoIUseTheBBTKUSBTTLModuleToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HowDoIUseTheBBTKUSBTTLModuleToolStripMenuItem.Click
+
+        strRTFFile = Application.StartupPath & "\Documentation\USB TTL Manual.pdf"
+        frmHelp.Show()
+
+    End Sub
+
+    Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click
+
+        MessageBox.Show(My.Application.Info.Title & vbNewLine & "Version " & My.Application.Info.Version.ToString(), "About Software", MessageBoxButtons.OK, MessageBoxIcon.Information)
+
+    End Sub
+
+    Private Sub cmdDone_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDone.Click, ExitToolStripMenuItem.Click
+
+        ' Closing disposes the form's components, and with them the port.
+        Close()
+
+    End Sub
+
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         QueryPerformanceFrequency(Freq)
