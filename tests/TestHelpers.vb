@@ -14,7 +14,6 @@ Module TestHelpers
 
     Friend lstMessages As New List(Of String)
     Friend diaAnswer As DialogResult = DialogResult.No
-    Dim tmrMessageWatch As Timer
 
     ''' <summary>Points Mono's registry at a copy of stubs/registry, never at the tracked one.</summary>
     Sub UseRegistryCopy(ByVal strPortName As String, ByVal intLatencyTimer As Integer)
@@ -45,13 +44,12 @@ Module TestHelpers
         UseRegistryCopy(If(booDriverInstalled, strModulePath, Nothing), intLatencyTimer)
         lstMessages.Clear()
         diaAnswer = DialogResult.No
-        If tmrMessageWatch Is Nothing Then
-            tmrMessageWatch = New Timer With {.Interval = 50}
-            AddHandler tmrMessageWatch.Tick, AddressOf AnswerMessageBoxes
-        End If
-        tmrMessageWatch.Start()
 
         Dim frmTest As New frmMain()
+        Dim tmrMessageWatch As New Timer With {.Interval = 50}
+        AddHandler tmrMessageWatch.Tick, AddressOf AnswerMessageBoxes
+        AddHandler frmTest.Disposed, Sub() tmrMessageWatch.Dispose()
+        tmrMessageWatch.Start()
         frmTest.Show()
         Pump(200)
         Return frmTest

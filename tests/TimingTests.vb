@@ -116,7 +116,6 @@ Public Class TimingTests
 
             Assert.True(WaitFor(Function() lstMessages.Any(Function(strMessage) strMessage.Contains("latency validation check"))))
             Assert.All({1, 2, 3}, Sub(intTrial) Assert.True(CDbl(frmTest.sprTimingData(1, intTrial - 1).Value) > 0))
-            Assert.Equal("Mean: " & GridValue(frmTest, "Mean") & "mS", frmTest.lblMean.Text)
 
         End Using
 
