@@ -417,6 +417,7 @@ Partial Public Class frmMain
         If intTimingTestCounter = intTTCycles + 1 Then
 
             txtPortInValue.Text = "00"
+            strBytesReceived = "00"
             CheckInLEDs()
 
             tmrAutoDoubleTapTest.Enabled = False

@@ -29,6 +29,9 @@ Public Class TimingTests
             Assert.InRange(CDbl(GridValue(frmTest, "Min")), 0.14, 1)
             Assert.Equal(10, frmTest.chtTimingTestData.Series(0).Points.Count)
             Assert.True(frmTest.cmdAutoDoubleTapTest.Enabled)
+            ' The module's timer counts are no input values: the input LEDs end all off.
+            Assert.Equal("00", frmTest.txtPortInValue.Text)
+            Assert.DoesNotContain(True, {frmTest.ledIn1, frmTest.ledIn2, frmTest.ledIn3, frmTest.ledIn4, frmTest.ledIn5, frmTest.ledIn6, frmTest.ledIn7, frmTest.ledIn8}.Select(Function(ledIn) ledIn.Value))
 
         End Using
 
