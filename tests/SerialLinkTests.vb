@@ -64,8 +64,7 @@ Public Class SerialLinkTests
             mdlModule.SetInputs("A5")
 
             Assert.True(WaitFor(Function() frmTest.txtPortInValue.Text = "A5"))
-            Assert.Equal({True, False, True, False, False, True, False, True},
-                         {frmTest.ledIn1, frmTest.ledIn2, frmTest.ledIn3, frmTest.ledIn4, frmTest.ledIn5, frmTest.ledIn6, frmTest.ledIn7, frmTest.ledIn8}.Select(Function(ledIn) ledIn.Value))
+            Assert.Equal({True, False, True, False, False, True, False, True}, InputLeds(frmTest))
 
         End Using
 

@@ -64,6 +64,13 @@ Module TestHelpers
 
     End Sub
 
+    ''' <summary>The input LEDs' states, line 1 first.</summary>
+    Function InputLeds(ByVal frmTest As frmMain) As Boolean()
+
+        Return {frmTest.ledIn1, frmTest.ledIn2, frmTest.ledIn3, frmTest.ledIn4, frmTest.ledIn5, frmTest.ledIn6, frmTest.ledIn7, frmTest.ledIn8}.Select(Function(ledIn) ledIn.Value).ToArray()
+
+    End Function
+
     Private Sub AnswerMessageBoxes(ByVal sender As Object, ByVal e As EventArgs)
 
         For Each frmOpen As Form In Application.OpenForms.Cast(Of Form)().ToList()

@@ -31,7 +31,7 @@ Public Class TimingTests
             Assert.True(frmTest.cmdAutoDoubleTapTest.Enabled)
             ' The module's timer counts are no input values: the input LEDs end all off.
             Assert.Equal("00", frmTest.txtPortInValue.Text)
-            Assert.DoesNotContain(True, {frmTest.ledIn1, frmTest.ledIn2, frmTest.ledIn3, frmTest.ledIn4, frmTest.ledIn5, frmTest.ledIn6, frmTest.ledIn7, frmTest.ledIn8}.Select(Function(ledIn) ledIn.Value))
+            Assert.DoesNotContain(True, InputLeds(frmTest))
 
         End Using
 
