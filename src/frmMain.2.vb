@@ -480,6 +480,11 @@ Partial Public Class frmMain
 
     Private Sub cmdAutoRoundTripTest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAutoRoundTripTest.Click
 
+        ' Clears slots 1 to 1000 so a trial that gets no reply shows no value from an earlier run.
+        For intCounter As Integer = 1 To 1000
+            strTimingTestData(intCounter) = ""
+        Next
+
         intTimingTestCounter = 0
 
         intTTCycles = Convert.ToInt32(numTTCycles.Value)

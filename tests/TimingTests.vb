@@ -120,6 +120,13 @@ Public Class TimingTests
             Assert.True(WaitFor(Function() lstMessages.Any(Function(strMessage) strMessage.Contains("latency validation check"))))
             Assert.All({1, 2, 3}, Sub(intTrial) Assert.True(CDbl(frmTest.sprTimingData(1, intTrial - 1).Value) > 0))
 
+            ' A run whose trials get no reply shows no times left from the run before.
+            mdlModule.Suspend()
+            lstMessages.Clear()
+            frmTest.cmdAutoRoundTripTest.PerformClick()
+            Assert.True(WaitFor(Function() lstMessages.Any(Function(strMessage) strMessage.Contains("latency validation check"))))
+            Assert.Equal("0.00", GridValue(frmTest, "Max"))
+
         End Using
 
     End Sub
