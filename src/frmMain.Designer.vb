@@ -123,7 +123,7 @@ Partial Class frmMain
         Me.ToolStrip = New System.Windows.Forms.ToolStrip()
         Me.NewToolStripButton = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
-        Me.ToolStripButton1 = New System.Windows.Forms.ToolStripButton()
+        Me.ResetCOMPortToolStripButton = New System.Windows.Forms.ToolStripButton()
         Me.GroupBox4 = New System.Windows.Forms.GroupBox()
         Me.lblSD = New System.Windows.Forms.Label()
         Me.lblMean = New System.Windows.Forms.Label()
@@ -1011,7 +1011,7 @@ Partial Class frmMain
         Me.txtPortOutValue.Text = "00"
         Me.txtPortOutValue.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         'ToolStrip
-        Me.ToolStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewToolStripButton, Me.ToolStripSeparator1, Me.ToolStripButton1})
+        Me.ToolStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewToolStripButton, Me.ToolStripSeparator1, Me.ResetCOMPortToolStripButton})
         Me.ToolStrip.Location = New System.Drawing.Point(0, 24)
         Me.ToolStrip.Name = "ToolStrip"
         Me.ToolStrip.Size = New System.Drawing.Size(676, 39)
@@ -1029,15 +1029,15 @@ Partial Class frmMain
         'ToolStripSeparator1
         Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
         Me.ToolStripSeparator1.Size = New System.Drawing.Size(6, 39)
-        'ToolStripButton1
-        Me.ToolStripButton1.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.ToolStripButton1.Enabled = False
-        Me.ToolStripButton1.Image = CType(resources.GetObject("ToolStripButton1.Image"), System.Drawing.Image)
-        Me.ToolStripButton1.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
-        Me.ToolStripButton1.ImageTransparentColor = System.Drawing.Color.Fuchsia
-        Me.ToolStripButton1.Name = "ToolStripButton1"
-        Me.ToolStripButton1.Size = New System.Drawing.Size(36, 36)
-        Me.ToolStripButton1.Text = "Reset serial port"
+        'ResetCOMPortToolStripButton
+        Me.ResetCOMPortToolStripButton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.ResetCOMPortToolStripButton.Enabled = False
+        Me.ResetCOMPortToolStripButton.Image = CType(resources.GetObject("ResetCOMPortToolStripButton.Image"), System.Drawing.Image)
+        Me.ResetCOMPortToolStripButton.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
+        Me.ResetCOMPortToolStripButton.ImageTransparentColor = System.Drawing.Color.Fuchsia
+        Me.ResetCOMPortToolStripButton.Name = "ResetCOMPortToolStripButton"
+        Me.ResetCOMPortToolStripButton.Size = New System.Drawing.Size(36, 36)
+        Me.ResetCOMPortToolStripButton.Text = "Reset serial port"
         'GroupBox4
         Me.GroupBox4.Controls.Add(Me.lblSD)
         Me.GroupBox4.Controls.Add(Me.Label8)

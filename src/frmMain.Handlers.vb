@@ -26,33 +26,33 @@ Partial Public Class frmMain
 
     Sub CheckOutLEDs()
 
-        intOuputPortValue = 0
+        intOutputPortValue = 0
         If ledOut8.Value = True Then
-            intOuputPortValue = intOuputPortValue + 128
+            intOutputPortValue = intOutputPortValue + 128
         End If
         If ledOut7.Value = True Then
-            intOuputPortValue = intOuputPortValue + 64
+            intOutputPortValue = intOutputPortValue + 64
         End If
         If ledOut6.Value = True Then
-            intOuputPortValue = intOuputPortValue + 32
+            intOutputPortValue = intOutputPortValue + 32
         End If
         If ledOut5.Value = True Then
-            intOuputPortValue = intOuputPortValue + 16
+            intOutputPortValue = intOutputPortValue + 16
         End If
         If ledOut4.Value = True Then
-            intOuputPortValue = intOuputPortValue + 8
+            intOutputPortValue = intOutputPortValue + 8
         End If
         If ledOut3.Value = True Then
-            intOuputPortValue = intOuputPortValue + 4
+            intOutputPortValue = intOutputPortValue + 4
         End If
         If ledOut2.Value = True Then
-            intOuputPortValue = intOuputPortValue + 2
+            intOutputPortValue = intOutputPortValue + 2
         End If
         If ledOut1.Value = True Then
-            intOuputPortValue = intOuputPortValue + 1
+            intOutputPortValue = intOutputPortValue + 1
         End If
 
-        strHex = intOuputPortValue.ToString("X2")
+        strHex = intOutputPortValue.ToString("X2")
         txtPortOutValue.Text = strHex
 
         ' The whole byte is always written, so every output line is re-sent whenever any one
@@ -149,7 +149,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAPITime.Click
+    Private Sub cmdAPITime_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAPITime.Click
 
         booSingleTap = True
 
@@ -234,7 +234,7 @@ Partial Public Class frmMain
 
         Dim dblMeanMS As Double
         Dim dblSDVariance As Double
-        Dim db1SDMS As Double
+        Dim dblSDMS As Double
 
         Dim dblTotalMS As Double
         Dim dblCurrentData As Double
@@ -329,11 +329,11 @@ Partial Public Class frmMain
         sprTimingData.Item(0, intTTCycles + 4).Value = "Variance"
         sprTimingData.Item(1, intTTCycles + 4).Value = FormatNumber(dblSDVariance, 2)
 
-        db1SDMS = Math.Sqrt(dblSDVariance)
+        dblSDMS = Math.Sqrt(dblSDVariance)
 
         sprTimingData.Item(0, intTTCycles + 3).Value = "SD"
-        sprTimingData.Item(1, intTTCycles + 3).Value = FormatNumber(db1SDMS, 2)
-        lblSD.Text = "SD: " & FormatNumber(db1SDMS, 2) & "mS"
+        sprTimingData.Item(1, intTTCycles + 3).Value = FormatNumber(dblSDMS, 2)
+        lblSD.Text = "SD: " & FormatNumber(dblSDMS, 2) & "mS"
 
         sprTimingData.Item(0, intTTCycles + 5).Value = "Min"
         sprTimingData.Item(1, intTTCycles + 5).Value = FormatNumber(dblMin, 2)
@@ -456,7 +456,7 @@ Partial Public Class frmMain
         CheckInLEDs()
         ' CDbl throws on text that is not a number, and this happens before the interface is
         ' disabled or the timer started.
-        intPICFactor = CDbl(txtPICFactor.Text)
+        dblPICFactor = CDbl(txtPICFactor.Text)
         ShowWaitCursor()
 
         DisableInterface()
@@ -536,7 +536,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
+    Private Sub ResetCOMPortToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetCOMPortToolStripButton.Click
 
         Cursor = Cursors.WaitCursor
         ShowWaitCursor()
@@ -786,7 +786,7 @@ Partial Public Class frmMain
             comPort.ReadExisting()
             comPort.DiscardInBuffer()
 
-            intPICFactor = CDbl(txtPICFactor.Text)
+            dblPICFactor = CDbl(txtPICFactor.Text)
             ' tmrReset keeps sending "#" while tmrSerialMonitor waits for "XX". The monitor stops
             ' both once it arrives.
             tmrReset.Enabled = True
@@ -845,7 +845,7 @@ Partial Public Class frmMain
 
         ElseIf booDoubleTap Then
 
-            dblElapsedTime = Val("&H" & strBytesReceived) / intPICFactor
+            dblElapsedTime = Val("&H" & strBytesReceived) / dblPICFactor
             lblElapsed.Text = FormatNumber(dblElapsedTime, 3) & "mS"
             If booAutoTest Then
                 strTimingTestData(intTimingTestCounter) = Str(dblElapsedTime)
@@ -929,7 +929,7 @@ Partial Public Class frmMain
     Sub EnableInterface(Optional ByVal booEnabled As Boolean = True)
 
         For Each objControl As Object In New Object() {ledOut1, ledOut2, ledOut3, ledOut4, ledOut5, ledOut6, ledOut7, ledOut8, _
-                cmdAutoDoubleTapTest, cmdTTLCalibrationOn, NewToolStripButton, ToolStripButton1, NewToolStripMenuItem, _
+                cmdAutoDoubleTapTest, cmdTTLCalibrationOn, NewToolStripButton, ResetCOMPortToolStripButton, NewToolStripMenuItem, _
                 cmdCheckRegistry, cmdCheckSettings, cboCOMPort}
             objControl.Enabled = booEnabled
         Next

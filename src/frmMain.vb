@@ -11,7 +11,7 @@ Partial Public Class frmMain
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents ToolStripButton1 As ToolStripButton
+    Friend WithEvents ResetCOMPortToolStripButton As ToolStripButton
     Friend WithEvents ledOut1 As NationalInstruments.UI.WindowsForms.Led
     Friend WithEvents ledOut2 As NationalInstruments.UI.WindowsForms.Led
     Friend WithEvents ledOut3 As NationalInstruments.UI.WindowsForms.Led
@@ -91,7 +91,7 @@ Partial Public Class frmMain
     ''' Integer. The same holds for the grouped declarations that follow.
     ''' </summary>
     Dim intSDATPos, intEDATPos, intEventsPos As Integer
-    Dim intOuputPortValue, intInputPortValue As Integer
+    Dim intOutputPortValue, intInputPortValue As Integer
     ''' <summary>
     ''' A counter difference turns into seconds when divided by Freq. For example, with Freq =
     ''' 10,000,000 and Ctr2 - Ctr1 = 25,000, the result is 0.0025 s, or 2.5 ms.
@@ -101,10 +101,7 @@ Partial Public Class frmMain
     Dim booTTLCalibration As Boolean
     Dim strTTLCalibration, strDoubleTap As String
     Dim intDoubleTap As Integer
-    ''' <summary>
-    ''' Declared Double, so fractional factors are kept rather than rounded to whole numbers.
-    ''' </summary>
-    Dim intPICFactor As Double
+    Dim dblPICFactor As Double
     Dim intTimingDelayInMs As Integer
     Dim booPICLatencyTest As Boolean
     Dim strHex As String
